@@ -35,10 +35,10 @@ Public Class FormFold
             FilList = IO.Directory.GetFiles(_MyPass, "TorteTix_List_*.txt")
             For Each CurName In FilList
                 CurSelName = IO.Path.GetFileNameWithoutExtension(CurName)
-                ' Strips the 13-character "TorteTix_List_" prefix, so "TorteTix_List_Photos.txt" is
+                ' Strips the 14-character "TorteTix_List_" prefix, so "TorteTix_List_Photos.txt" is
                 ' listed as "Photos"; a file named only with the prefix gives "" and is skipped
                 ' below.
-                FwoExt = CurSelName.Substring(13)
+                FwoExt = CurSelName.Substring(14)
                 If FwoExt <> "" Then
                     _LB_Master.Items.Add(FwoExt)
                     ' Setting SelectedIndex raises SelectedIndexChanged, which loads that list's
