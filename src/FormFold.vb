@@ -57,7 +57,9 @@ Public Class FormFold
 #Region "１．ボタン"
     Private Sub _B_OK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _B_OK.Click
         Try
-            ' Hides instead of closing so the same form and its lists can be shown again.
+            ' Hides instead of closing so the same form and its lists can be shown again. The
+            ' result ends the dialog, so that Mono enables the windows it disabled for it again.
+            Me.DialogResult = DialogResult.OK
             Me.Hide()
         Catch RExcept As Exception
             Call _LogOut(RExcept)

@@ -87,7 +87,7 @@ Namespace OzKMHook
                     RaiseEvent MouseMove(Me, e)
                 Case WM_MOUSEWHEEL
                     If Not (_Mouse AndAlso WheelEvent) Then Return False
-                    e.Delta = CShort((m.WParam.ToInt64() >> 16) And &HFFFF)
+                    e.Delta = CInt(m.WParam.ToInt64() << 32 >> 48)
                     RaiseEvent MouseWheel(Me, e)
                 Case Else
                     Return False
