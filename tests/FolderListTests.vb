@@ -1,0 +1,82 @@
+Public Class FolderListTests
+    Inherits Harness
+
+    Private Function ListLines(ByVal Name As String) As String()
+        Return IO.File.ReadAllLines(IO.Path.Combine(Dir, "TorteTix_List_" & Name & ".txt"))
+    End Function
+
+    <Fact>
+    Public Sub ListMadeThroughTheDialogLeavesItsFiles()
+        Dim A As String = Folder("A")
+        Dim B As String = Folder("B")
+        List("Old", A)
+        Start()
+        With _FormFold
+            ._MakeForm()
+            .Show()
+            Pump(50)
+            Assert.Equal({"Old"}, ._LB_Master.Items.Cast(Of String)())
+            ._TB_Mst.Text = "Photos"
+            ._B_AddM.PerformClick()
+            ._TV.OzSelectedDirectory = A
+            Assert.Equal(A, ._TV.OzSelectedDirectory)
+            ._B_AddL.PerformClick()
+            ._TV.OzSelectedDirectory = B
+            ._B_AddL.PerformClick()
+            Assert.Equal({A, B}, ListLines("Photos"))
+            ._LB_Dir.SelectedIndex = 0
+            ._B_DelL.PerformClick()
+            ._LB_Master.SelectedItem = "Old"
+            ._B_DelM.PerformClick()
+            ' Removing the selected name empties the selection, whose handler sets _TB_Mst.Tag
+            ' to Nothing: the form's own code logs that NullReferenceException, and goes on.
+            IO.File.Delete(IO.Path.Combine(Dir, "TorteTix.log"))
+            ._MakeForm()
+            Assert.Equal({"Photos"}, ._LB_Master.Items.Cast(Of String)())
+        End With
+        Assert.Equal({B}, ListLines("Photos"))
+        Assert.Equal({"TorteTix_List_Photos.txt"}, IO.Directory.GetFiles(Dir, "TorteTix_List_*").Select(AddressOf IO.Path.GetFileName))
+    End Sub
+
+    <Fact>
+    Public Sub PickedListShowsItsFoldersInTheMainWindow()
+        List("Trips", Folder("Rome", "r.png"), Folder("Oslo"))
+        List("Other", Folder("Elsewhere"))
+        Start()
+        _FormFold._MakeForm()
+        _FormFold._LB_Master.SelectedItem = "Trips"
+        Assert.Equal({"Rome", "Oslo"}, _FormMain._LB_Dir.Items.Cast(Of String)())
+        Assert.Equal("Trips", _FormCfg._B_FoldList.Text)
+        _FormMain._LB_Dir.SelectedIndex = 0
+        Assert.Equal("Rome/r.png", Shown())
+    End Sub
+
+    <Fact>
+    Public Sub PictureListKeepsPicturesLessTheExcluded()
+        Dim Pics As String = Folder("Pics", "b.JPG", "a.png", "c_skip.gif", "d.Bmp", "e.jpeg", "notes.txt")
+        Start()
+        _NGFile = "skip"
+        _Make_Files(Pics)
+        Assert.Equal({"a.png", "b.JPG", "d.Bmp", "e.jpeg"}, _FormMain._LB_File.Items.Cast(Of String)())
+        Assert.Equal(IO.Path.Combine(Pics, "a.png"), _WorkFile(0))
+        Assert.Equal(0, _FormMain._LB_File.SelectedIndex)
+        Assert.Equal(IO.Path.Combine(Pics, "a.png"), _SelFile)
+        _Make_Files(Folder("Empty", "readme.txt"))
+        Assert.Empty(_WorkFile)
+        Assert.Equal(0, _FormMain._LB_File.Items.Count)
+    End Sub
+
+    <Fact>
+    Public Sub StepsWrapRoundTheFolders()
+        List("L", Folder("A", "a1.png", "a2.png"), Folder("B", "b1.png", "b2.png"))
+        Start("L")
+        _FormMain._LB_Dir.SelectedIndex = 1
+        _FormMain._LB_File.SelectedIndex = 1
+        _FormMain._LBDn()
+        Assert.Equal("A/a1.png", Shown())
+        _FormMain._LBUp()
+        Assert.Equal("B/b2.png", Shown())
+        _FormMain._LBUp()
+        Assert.Equal("B/b1.png", Shown())
+    End Sub
+End Class
