@@ -105,8 +105,10 @@ Module ModMain
         Call _Loc_Main()
 
         If _StartCont Then
+            ' Selecting the folder selects its first picture, so the saved one is kept aside.
+            Dim FilePos As Integer = _CurFilePos
             If _CurDirPos >= 1 AndAlso _CurDirPos <= _FormMain._LB_Dir.Items.Count Then _FormMain._LB_Dir.SelectedIndex = _CurDirPos - 1
-            If _CurFilePos >= 1 AndAlso _CurFilePos <= _FormMain._LB_File.Items.Count Then _FormMain._LB_File.SelectedIndex = _CurFilePos - 1
+            If FilePos >= 1 AndAlso FilePos <= _FormMain._LB_File.Items.Count Then _FormMain._LB_File.SelectedIndex = FilePos - 1
         End If
     End Sub
 #End Region

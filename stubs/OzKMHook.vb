@@ -20,6 +20,7 @@ Namespace OzKMHook
         Private Const WM_KEYUP As Integer = &H101
         Private Const WM_MOUSEMOVE As Integer = &H200
         Private Const WM_MOUSEWHEEL As Integer = &H20A
+        Private Const WM_MOUSELEAVE As Integer = &H2A3
 
         Public Event KeyDown(ByVal sender As Object, ByVal e As MyHookEventArgs)
         Public Event KeyUp(ByVal sender As Object, ByVal e As MyHookEventArgs)
@@ -82,7 +83,8 @@ Namespace OzKMHook
                     If Not _Key Then Return False
                     e.vkCode = CInt(m.WParam.ToInt64() And &HFFFF)
                     If m.Msg = WM_KEYDOWN Then RaiseEvent KeyDown(Me, e) Else RaiseEvent KeyUp(Me, e)
-                Case WM_MOUSEMOVE
+                Case WM_MOUSEMOVE, WM_MOUSELEAVE
+                    ' Leaving a window is the last move these windows see: it tells where the pointer went.
                     If Not (_Mouse AndAlso MoveEvent) Then Return False
                     RaiseEvent MouseMove(Me, e)
                 Case WM_MOUSEWHEEL

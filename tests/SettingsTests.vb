@@ -44,6 +44,21 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub RestartResumesThePictureAndStartsTheShow()
+        List("L", Folder("A", "a1.png"), Folder("B", "b1.png", "b2.png"))
+        Start("L")
+        Assert.False(_RunSts)
+        _FormCfg._ChkB_RunStart.Checked = True
+        _FormMain._LB_Dir.SelectedIndex = 1
+        _FormMain._LB_File.SelectedIndex = 1
+        _FormMain._B_Exit.PerformClick()
+
+        Restart()
+        Assert.Equal("B/b2.png", Shown())
+        Assert.True(_RunSts)
+    End Sub
+
+    <Fact>
     Public Sub MainWindowGoesToTheCheckedCorner()
         Start()
         Dim Area As Rectangle = Screen.PrimaryScreen.WorkingArea
