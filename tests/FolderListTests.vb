@@ -38,13 +38,36 @@ Public Class FolderListTests
         Assert.Equal({"TorteTix_List_Photos.txt"}, IO.Directory.GetFiles(Dir, "TorteTix_List_*").Select(AddressOf IO.Path.GetFileName))
     End Sub
 
+    ''' <summary>
+    ''' Runs Action once, Ms from now, from the message loop of whichever dialog is open then.
+    ''' </summary>
+    Private Shared Sub Later(ByVal Ms As Integer, ByVal Action As Action)
+        Dim Tim As New Timer With {.Interval = Ms}
+        AddHandler Tim.Tick, Sub()
+                                 Tim.Stop()
+                                 Action()
+                             End Sub
+        Tim.Start()
+    End Sub
+
     <Fact>
-    Public Sub PickedListShowsItsFoldersInTheMainWindow()
+    Public Sub ClosingTheDialogsShowsThePickedListInTheMainWindow()
         List("Trips", Folder("Rome", "r.png"), Folder("Oslo"))
         List("Other", Folder("Elsewhere"))
         Start()
-        _FormFold._MakeForm()
-        _FormFold._LB_Master.SelectedItem = "Trips"
+        Later(300, Sub()
+                       Later(300, Sub()
+                                      _FormFold._LB_Master.SelectedItem = "Trips"
+                                      _FormFold._B_OK.PerformClick()
+                                      Later(300, Sub() _FormCfg._B_Close.PerformClick())
+                                  End Sub)
+                       _FormCfg._B_FoldList.PerformClick()
+                   End Sub)
+        ' Should the settings dialog stay disabled, this ends it all the same.
+        Later(5000, Sub() _FormCfg.DialogResult = DialogResult.Cancel)
+        _FormMain._B_Opt.PerformClick()
+        Assert.True(_FormMain.Enabled)
+        Assert.Contains("SelMst=Trips", IO.File.ReadAllLines(IO.Path.Combine(Dir, "TorteTix.ini")))
         Assert.Equal({"Rome", "Oslo"}, _FormMain._LB_Dir.Items.Cast(Of String)())
         Assert.Equal("Trips", _FormCfg._B_FoldList.Text)
         _FormMain._LB_Dir.SelectedIndex = 0

@@ -60,6 +60,30 @@ Public Class HookTests
     End Sub
 
     <Fact>
+    Public Sub MinimisedWindowLivesInTheTrayUntilClicked()
+        ' Minimising takes a window manager.
+        Dim WindowManager As Process = Process.Start("openbox")
+        Try
+            Pump(500)
+            Start()
+            _FormMain.WindowState = FormWindowState.Minimized
+            Pump(300)
+            Assert.True(_FormMain._NI.Visible)
+            Assert.NotNull(_FormMain._NI.Icon)
+            Assert.False(_FormMain.ShowInTaskbar)
+            ' A left click on the icon, as the tray hands it to FormMain.
+            GetType(FormMain).GetMethod("_NI_MouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                Invoke(_FormMain, {_FormMain._NI, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+            Pump(300)
+            Assert.Equal(FormWindowState.Normal, _FormMain.WindowState)
+            Assert.False(_FormMain._NI.Visible)
+            Assert.True(_FormMain.ShowInTaskbar)
+        Finally
+            WindowManager.Kill()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DeleteSendsTheShownPictureToTheTrash()
         StartWithPictures()
         Dim Pic As String = _SelFile

@@ -66,22 +66,18 @@ Public Class ShowTests
     Public Sub RunButtonStartsStopsAndStartsAgain()
         List("L", Folder("A", "a1.png"))
         Start("L")
-        ' The context menu leaves 停止 disabled while stopped and 開始 while running.
-        _FormMain._CMS.Show(_FormMain, Point.Empty)
-        _FormMain._CMS.Close()
-        _FormMain._B_Run.PerformClick()
-        Assert.True(_RunSts)
-        Assert.True(_FormMain._Tim.Enabled)
-        Assert.Equal("止", _FormMain._B_Run.Text)
-        _FormMain._CMS.Show(_FormMain, Point.Empty)
-        _FormMain._CMS.Close()
-        _FormMain._B_Run.PerformClick()
-        Assert.False(_RunSts)
-        Assert.False(_FormMain._Tim.Enabled)
-        Assert.Equal("始", _FormMain._B_Run.Text)
-        _FormMain._B_Run.PerformClick()
-        Assert.True(_RunSts)
-        Assert.True(_FormMain._Tim.Enabled)
+        Dim States() As Boolean = {True, False, True, False, True}
+        For I As Integer = 0 To States.Length - 1
+            ' Opened while stopped, the context menu leaves 停止 disabled; while running, 開始.
+            If I Mod 3 = 0 Then
+                _FormMain._CMS.Show(_FormMain, Point.Empty)
+                _FormMain._CMS.Close()
+            End If
+            _FormMain._B_Run.PerformClick()
+            Assert.Equal(States(I), _RunSts)
+            Assert.Equal(States(I), _FormMain._Tim.Enabled)
+            Assert.Equal(If(States(I), "止", "始"), _FormMain._B_Run.Text)
+        Next
     End Sub
 
     <Fact>
