@@ -333,8 +333,8 @@ Module ModMain
         Try
             If _SelFile = "" Then Exit Sub
             Dim PicSize As Size
-            Using Pic As New IO.FileStream(_SelFile, IO.FileMode.Open, IO.FileAccess.Read)
-                PicSize = Image.FromStream(Pic, False, False).Size
+            Using Pic As New IO.FileStream(_SelFile, IO.FileMode.Open, IO.FileAccess.Read), Img As Image = Image.FromStream(Pic, False, False)
+                PicSize = Img.Size
             End Using
             Dim ShownSize As Size = If(_RqStretch, Screen.PrimaryScreen.Bounds.Size, PicSize)
             _FormMain._Sts1.Text = PicSize.Width & " x " & PicSize.Height
