@@ -70,6 +70,19 @@ Namespace OzKMHook
         End Sub
 
         Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+            ' Every message of the program passes here: only those that are raised go on.
+            Dim Raised As Boolean
+            Select Case m.Msg
+                Case WM_KEYDOWN, WM_KEYUP
+                    Raised = _Key
+                Case WM_MOUSEMOVE, WM_MOUSELEAVE
+                    ' Leaving a window is the last move these windows see: it tells where the pointer went.
+                    Raised = _Mouse AndAlso MoveEvent
+                Case WM_MOUSEWHEEL
+                    Raised = _Mouse AndAlso WheelEvent
+            End Select
+            If Not Raised Then Return False
+
             Dim e As New MyHookEventArgs
             e.Point = Control.MousePosition
             If CheckProcess Then
@@ -80,19 +93,13 @@ Namespace OzKMHook
 
             Select Case m.Msg
                 Case WM_KEYDOWN, WM_KEYUP
-                    If Not _Key Then Return False
                     e.vkCode = CInt(m.WParam.ToInt64() And &HFFFF)
                     If m.Msg = WM_KEYDOWN Then RaiseEvent KeyDown(Me, e) Else RaiseEvent KeyUp(Me, e)
-                Case WM_MOUSEMOVE, WM_MOUSELEAVE
-                    ' Leaving a window is the last move these windows see: it tells where the pointer went.
-                    If Not (_Mouse AndAlso MoveEvent) Then Return False
-                    RaiseEvent MouseMove(Me, e)
                 Case WM_MOUSEWHEEL
-                    If Not (_Mouse AndAlso WheelEvent) Then Return False
                     e.Delta = CInt(m.WParam.ToInt64() << 32 >> 48)
                     RaiseEvent MouseWheel(Me, e)
                 Case Else
-                    Return False
+                    RaiseEvent MouseMove(Me, e)
             End Select
             Return e.Handled
         End Function
