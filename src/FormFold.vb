@@ -168,7 +168,8 @@ Public Class FormFold
     Private Sub _LB_Master_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _LB_Master.SelectedIndexChanged
         Try
             _CurMstIdx = _LB_Master.SelectedIndex
-            _SelMst = _LB_Master.SelectedItem
+            ' An emptied selection gives "", as Tag must not be Nothing for TextChanged.
+            _SelMst = If(_LB_Master.SelectedItem, "")
             ' Tag must be set before Text so that TextChanged sees them equal and does not clear
             ' the folder list loaded below.
             _TB_Mst.Tag = _SelMst

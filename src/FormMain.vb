@@ -261,6 +261,10 @@ Public Class FormMain
 			_LogOut(ex)
 		End Try
 	End Sub
+	Private Sub _LB_File_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles _LB_File.KeyDown
+		' A selection changed before this key, by a click or the show, is not the key's doing.
+		_IdxChg = False
+	End Sub
 	Private Sub _LB_File_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles _LB_File.KeyUp
 		Try
 			If _IdxChg Then			'ListBoxのSelectedIndexが変わっていたらはじく

@@ -28,9 +28,9 @@ Public Class FolderListTests
             ._B_DelL.PerformClick()
             ._LB_Master.SelectedItem = "Old"
             ._B_DelM.PerformClick()
-            ' Removing the selected name empties the selection, whose handler sets _TB_Mst.Tag
-            ' to Nothing: the form's own code logs that NullReferenceException, and goes on.
-            IO.File.Delete(IO.Path.Combine(Dir, "TorteTix.log"))
+            ' With the selection emptied, a typed name is still taken up.
+            ._TB_Mst.Text = "Next"
+            Assert.Equal("Next", _SelMst)
             ._MakeForm()
             Assert.Equal({"Photos"}, ._LB_Master.Items.Cast(Of String)())
         End With
