@@ -134,7 +134,7 @@ Module ModMain
             _RqTile = CBool(Ini("RqTile"))
             CType(_FormCfg._GB_MainPos.Controls("_RB_Main_" & Ini("MainPos")), RadioButton).Checked = True
             _MainTop = CBool(Ini("MainTop"))
-            _FormMain.TopMost = _MainTop
+            Call _SetTopMost()
             _StartCont = CBool(Ini("StartCont"))
             _StartRun = CBool(Ini("StartRun"))
             _NGFile = Ini("NGFile")
