@@ -156,16 +156,8 @@ Public Class FormCfg
     End Sub
 
 #Region "自身"
-    Private Shared __ENCList As New System.Collections.ArrayList '//// Add ////
     Public Sub New()
         MyBase.New()
-
-        '/// ADD -- Start ///
-        SyncLock __ENCList
-            ' Weak references let this shared list hold each form without keeping it alive.
-            __ENCList.Add(New WeakReference(Me))
-        End SyncLock
-        '/// ADD -- End ///
 
         '本体の起動で (InitializeComponent()) をコールします
         Call InitializeComponent()
