@@ -74,19 +74,15 @@ Public Class FormCfg
 #Region "FolderList"
     Private Sub _B_FoldList_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _B_FoldList.Click
         Try
-            Try
-                _FormFold.Location = _FoldLoc
-                Call _FormFold._MakeForm()
-                _FormFold.ShowDialog()
-                ' The folder list is read again after the modal dialog closes, and the button then
-                ' shows _SelMst.
-                Call _ReadDirList()
-                _B_FoldList.Text = _SelMst
-            Catch ex As Exception
-                Call _LogOut(ex)
-            End Try
-        Catch ex1 As Exception
-            Call _LogOut(ex1)
+            _FormFold.Location = _FoldLoc
+            Call _FormFold._MakeForm()
+            _FormFold.ShowDialog()
+            ' The folder list is read again after the modal dialog closes, and the button then
+            ' shows _SelMst.
+            Call _ReadDirList()
+            _B_FoldList.Text = _SelMst
+        Catch ex As Exception
+            Call _LogOut(ex)
         End Try
     End Sub
 
