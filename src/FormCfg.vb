@@ -144,7 +144,7 @@ Public Class FormCfg
             _RB_Size_Full.Checked = _RqStretch
             ' The timer value is read back from the progress bar's Maximum, so that value and
             ' _IntTim must stay equal.
-            _UD_Time.Value = CDec(_FormMain._Prg.Maximum)
+            _UD_Time.Value = _FormMain._Prg.Maximum
             _TB_Pass.Text = _NGFile
         Catch ex As Exception
             Call _LogOut(ex)
