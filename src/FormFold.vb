@@ -25,25 +25,25 @@ Public Class FormFold
     Public Sub _MakeForm()
         Try
             Dim FilList() As String
+            Dim MstName As String
             Dim FwoExt As String
-            Dim CurSelName As String
-            Dim CurName As String
+            Dim CurFile As String
 
             _LB_Master.Items.Clear()
 
             ' A missing folder throws here; the list stays empty because it was cleared above.
             FilList = IO.Directory.GetFiles(_MyPass, "TorteTix_List_*.txt")
-            For Each CurName In FilList
-                CurSelName = IO.Path.GetFileNameWithoutExtension(CurName)
+            For Each CurFile In FilList
+                FwoExt = IO.Path.GetFileNameWithoutExtension(CurFile)
                 ' Strips the 14-character "TorteTix_List_" prefix, so "TorteTix_List_Photos.txt" is
                 ' listed as "Photos"; a file named only with the prefix gives "" and is skipped
                 ' below.
-                FwoExt = CurSelName.Substring(14)
-                If FwoExt <> "" Then
-                    _LB_Master.Items.Add(FwoExt)
+                MstName = FwoExt.Substring(14)
+                If MstName <> "" Then
+                    _LB_Master.Items.Add(MstName)
                     ' Setting SelectedIndex raises SelectedIndexChanged, which loads that list's
                     ' folders and updates the main screen.
-                    If _SelMst <> "" AndAlso FwoExt = _SelMst Then
+                    If _SelMst <> "" AndAlso MstName = _SelMst Then
                         _LB_Master.SelectedIndex = _LB_Master.Items.Count - 1
                     End If
                 End If
